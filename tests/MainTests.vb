@@ -3,6 +3,7 @@ Public Class MainTests
 
     <Fact>
     Public Sub NewAnalysisSavesThePaperAndWritesItsResultsBack()
+        thePublic.flag = True ' as a 查询 before leaves it
         Dim start As New main
         start.Show()
         Dim mean As String = Nothing
