@@ -49,6 +49,7 @@ Public Class scorepict
         m = 0
 
         If hi = 0 Then
+            RemoveHandler MyBase.Paint, AddressOf scorepict_Paint
             MsgBox("没有成绩信息")
             Return
         End If

@@ -46,7 +46,11 @@ Public Class ScorepictTests
         Bands(0, 0, 0, 0, 0, 0, 0)
         Dim pict As New scorepict
         Using g = pict.CreateGraphics()
-            Assert.Single(Answer(Sub() Raise(pict, "OnPaint", New PaintEventArgs(g, pict.ClientRectangle)), Reply(DialogResult.OK)))
+            ' A repaint after the message box is closed does not bring it back.
+            Assert.Single(Answer(Sub()
+                                     Raise(pict, "OnPaint", New PaintEventArgs(g, pict.ClientRectangle))
+                                     Raise(pict, "OnPaint", New PaintEventArgs(g, pict.ClientRectangle))
+                                 End Sub, Reply(DialogResult.OK), Reply(DialogResult.OK)))
         End Using
     End Sub
 End Class
