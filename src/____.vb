@@ -28,6 +28,10 @@ Public Class theNew
         Me.Close()
     End Sub
 
+    Private Sub theNew_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        MyCon.Close()
+    End Sub
+
 #Region "创建表"
     Private Sub theNew_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sql As String
@@ -126,9 +130,10 @@ Public Class theNew
         ' with this name. The insert above failing on a duplicate name is what makes that row the
         ' new paper.
         no = CInt(CType(MyDs.Tables("paper").Rows(Navigator.Position).Item("pno").ToString, Decimal))
+        Dim entered As DataTable = T.Copy()
         i = 1
-        ' Each saved row is removed from T, so if an insert fails, the saved questions are gone
-        ' from the grid and only the unsaved ones remain.
+        ' Each saved row is removed from T. If an insert fails, the paper and the questions saved
+        ' so far are deleted again and the grid gets back every question entered.
         While T.Rows.Count <> 0
             ' qn and qs are declared (50) and slot 0 is skipped, so questions fill indices 1 to
             ' 50.
@@ -142,6 +147,14 @@ Public Class theNew
                 MyCom.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox("试题输入数据库时出错！")
+                MyCom.CommandText = "Delete From question where pno=?"
+                MyCom.Parameters.Clear()
+                MyCom.Parameters.AddWithValue("pno", no)
+                MyCom.ExecuteNonQuery()
+                MyCom.CommandText = "Delete From paper where pno=?"
+                MyCom.ExecuteNonQuery()
+                T.Clear()
+                T.Merge(entered)
                 Exit Sub
             End Try
             i = i + 1
@@ -157,8 +170,9 @@ Public Class theNew
             MessageBox.Show("已经没有题目可以删除", "操作错误")
             Exit Sub
         End If
-        ' CurrentRowIndex is the grid row that has focus.
-        T.Rows.RemoveAt(DataGrid1.CurrentRowIndex)
+        ' CurrentRowIndex is the grid row that has focus, counted in the grid's view of T (sorted
+        ' as its header was clicked, and holding the new row while it is being entered).
+        T.DefaultView.Delete(DataGrid1.CurrentRowIndex)
     End Sub
 
 End Class

@@ -65,6 +65,10 @@ Public Class _select
         MyCon.Close()
         Me.Close()
     End Sub
+
+    Private Sub _select_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        MyCon.Close()
+    End Sub
     '查询分析结果
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         MyCom.CommandText = "select * from paper"

@@ -26,7 +26,8 @@ Public Class result
 
     ''' <summary>
     ''' Formats a value with at most two decimals, e.g. 3.456 gives "3.46" and 0.05 gives "0.05". A
-    ''' fraction that rounds to 100 carries into the integer part, so 2.996 gives "3".
+    ''' fraction that rounds to 100 carries into the integer part, so 2.996 gives "3". A negative value
+    ''' keeps its sign, so -0.456 gives "-0.46".
     ''' </summary>
     Function change(ByVal ddd As Decimal) As String
 Dim aaii As Integer
@@ -34,6 +35,11 @@ Dim aass As String
 aass = ""
 If ddd = 0 Then
   Return "0"
+End If
+If ddd < 0 Then
+   aass = change(-ddd)
+   If aass <> "0" Then aass = "-" & aass
+   Return aass
 End If
 If ddd >= 1 Then
    aaii = Int(ddd)
@@ -236,6 +242,10 @@ End Sub
         ' The connection stays open from Load until this point.
         MyCon.Close()
         Me.Close()
+    End Sub
+
+    Private Sub result_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        MyCon.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

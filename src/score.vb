@@ -70,8 +70,9 @@ Public Class score
             Return
         End If
         ' The guard above stops removal from an empty table; the row removed is the one under the
-        ' grid cursor.
-        T.Rows.RemoveAt(DataGrid1.CurrentRowIndex)
+        ' grid cursor, counted in the grid's view of T (sorted as its header was clicked, and
+        ' holding the new row while it is being entered).
+        T.DefaultView.Delete(DataGrid1.CurrentRowIndex)
 
     End Sub
 
@@ -85,6 +86,10 @@ Public Class score
         Dim s, ss As Decimal
 
         thePublic.ccount = T.Rows.Count '学生总数
+        If thePublic.ccount = 0 Then
+            MessageBox.Show("请先输入各学生的单项分数", "操作错误")
+            Return
+        End If
         For i = 0 To thePublic.count - 1
             a(i) = 0
             b(i) = 0
@@ -117,47 +122,50 @@ Public Class score
                 MessageBox.Show("请先计算各学生的总分，可直接输入或按总分按钮", "操作错误")
                 Return
             End If
-            ' Totals and marks must parse as decimals; CDec throws on blank or other text here.
-            s = CDec(T.Rows(i).Item("总分").ToString) '取学生总分
-            avg = avg + s
-            ' Sums of s and s² give the population variance as E[s²] − E[s]².
-            f = f + s * s
-            For j = 1 To thePublic.count '计算每道题目
-                ss = CDec(T.Rows(i).Item(thePublic.qn(j)).ToString) '取该学生单题分数
-                a(j) = a(j) + ss
-                ' Sum of mark × total, for the covariance used in discrimination.
-                b(j) = b(j) + ss * s
-                sq(j) = sq(j) + ss * ss
-                If ss = 0 Then
-                    thePublic.o(j) = thePublic.o(j) + 1
-                End If
-            Next
+            ' Totals and marks must parse as decimals; a blank or other text stops the analysis.
+            Try
+                s = CDec(T.Rows(i).Item("总分").ToString) '取学生总分
+                avg = avg + s
+                ' Sums of s and s² give the population variance as E[s²] − E[s]².
+                f = f + s * s
+                For j = 1 To thePublic.count '计算每道题目
+                    ss = CDec(T.Rows(i).Item(thePublic.qn(j)).ToString) '取该学生单题分数
+                    a(j) = a(j) + ss
+                    ' Sum of mark × total, for the covariance used in discrimination.
+                    b(j) = b(j) + ss * s
+                    sq(j) = sq(j) + ss * ss
+                    If ss = 0 Then
+                        thePublic.o(j) = thePublic.o(j) + 1
+                    End If
+                Next
+            Catch ex As Exception
+                MessageBox.Show("有数据输入不对", "输入错误")
+                Return
+            End Try
 
             If thePublic.high < s Then thePublic.high = s '记录最高分
             If thePublic.low > s Then thePublic.low = s '记录最低分
 
             level = s '记录各个分数段的人数
-            ' Bands assume a 100-point scale with whole-number totals; a total such as 39.5, or
-            ' one below zero, falls in no band.
-            If level >= 0 AndAlso level <= 39 Then
+            ' Bands assume a 100-point scale; a total such as 39.5 counts below 40, and one below
+            ' zero falls in no band.
+            If level >= 0 AndAlso level < 40 Then
                 thePublic.p3 = thePublic.p3 + 1
-            ElseIf level >= 40 AndAlso level <= 49 Then
+            ElseIf level >= 40 AndAlso level < 50 Then
                 thePublic.p4 = thePublic.p4 + 1
-            ElseIf level >= 50 AndAlso level <= 59 Then
+            ElseIf level >= 50 AndAlso level < 60 Then
                 thePublic.p5 = thePublic.p5 + 1
-            ElseIf level >= 60 AndAlso level <= 69 Then
+            ElseIf level >= 60 AndAlso level < 70 Then
                 thePublic.p6 = thePublic.p6 + 1
-            ElseIf level >= 70 AndAlso level <= 79 Then
+            ElseIf level >= 70 AndAlso level < 80 Then
                 thePublic.p7 = thePublic.p7 + 1
-            ElseIf level >= 80 AndAlso level <= 89 Then
+            ElseIf level >= 80 AndAlso level < 90 Then
                 thePublic.p8 = thePublic.p8 + 1
             ElseIf level >= 90 Then
                 thePublic.p9 = thePublic.p9 + 1
             End If
         Next
 
-        ' With no rows the loop is skipped and these Double divisions give NaN instead of
-        ' throwing.
         avg = avg / thePublic.ccount
         thePublic.EE = avg
         f = f / thePublic.ccount
@@ -172,12 +180,9 @@ Public Class score
             b(j) = b(j) / thePublic.ccount
             sq(j) = sq(j) / thePublic.ccount
             ' Pearson correlation of question mark with total. If every mark on a question, or
-            ' every total, is equal, the denominator is zero and the result is NaN rather than an
-            ' error.
+            ' every total, is equal, the denominator is zero and the question does not discriminate.
             thePublic.qr(j) = (b(j) - a(j) * avg) / (thePublic.D * Math.Pow(sq(j) - a(j) * a(j), 0.5))
-            ' The sign is dropped, so a question that correlates negatively with the total reports
-            ' as positive.
-            thePublic.qr(j) = Math.Abs(thePublic.qr(j))
+            If Double.IsNaN(thePublic.qr(j)) Then thePublic.qr(j) = 0
         Next
 
         ' Setting DialogResult closes a modally shown form and reports OK; closing through Button3

@@ -31,7 +31,7 @@ Public Class ResultTests
 
     <Fact>
     Public Sub ChangeKeepsAtMostTwoDecimals()
-        Assert.Equal({"0", "5", "3.46", "0.05", "0.12", "3"},
-                     {0D, 5D, 3.456D, 0.05D, 0.125D, 2.996D}.Select(AddressOf New result().change))
+        Assert.Equal({"0", "5", "3.46", "0.05", "0.12", "3", "-0.46", "0"},
+                     {0D, 5D, 3.456D, 0.05D, 0.125D, 2.996D, -0.456D, -0.001D}.Select(AddressOf New result().change))
     End Sub
 End Class

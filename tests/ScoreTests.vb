@@ -36,8 +36,14 @@ Public Class ScoreTests
     End Sub
 
     <Fact>
-    Public Sub AnalysisNeedsEveryTotal()
+    Public Sub AnalysisNeedsStudentsWithEveryTotalAndMark()
         Dim form = Marks({"1", "20", "30"})
+        Assert.Equal({"操作错误"}, Answer(AddressOf form.Button2.PerformClick, Reply(DialogResult.OK)))
+        ' A total typed in, as the prompt allows, beside a blank mark.
+        Dim students = CType(form.DataGrid1.DataSource, DataTable)
+        students.Rows(0)("总分") = "50" : students.Rows(0)("解答") = ""
+        Assert.Equal({"输入错误"}, Answer(AddressOf form.Button2.PerformClick, Reply(DialogResult.OK)))
+        students.Clear()
         Assert.Equal({"操作错误"}, Answer(AddressOf form.Button2.PerformClick, Reply(DialogResult.OK)))
         Assert.Equal(DialogResult.None, form.DialogResult)
     End Sub
@@ -52,11 +58,28 @@ Public Class ScoreTests
     End Sub
 
     <Fact>
+    Public Sub DiscriminationKeepsItsSignAndIsZeroWithoutSpread()
+        Marks({"1", "40", "0", "40"}, {"2", "0", "60", "60"}).Button2.PerformClick()
+        Assert.Equal(-1, thePublic.qr(1), 4)
+        Assert.Equal(1, thePublic.qr(2), 4)
+        Marks({"1", "40", "30", "70"}, {"2", "40", "50", "90"}).Button2.PerformClick()
+        Assert.Equal(0.0, thePublic.qr(1))
+    End Sub
+
+    <Fact>
     Public Sub DeleteRowRemovesTheFocusedRow()
         Dim form = Marks({"1", "20", "30"}, {"2", "10", "30"}, {"3", "10", "10"})
+        Dim students = CType(form.DataGrid1.DataSource, DataTable)
         form.DataGrid1.CurrentRowIndex = 1
         form.Button1.PerformClick()
-        Assert.Equal({"1", "3"}, CType(form.DataGrid1.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("学号")))
+        Assert.Equal({"1", "3"}, students.Rows.Cast(Of DataRow).Select(Function(r) r("学号")))
+        ' Sorted by a header, grid row 0 is student 3; deleting on the new row keeps the rest.
+        students.DefaultView.Sort = "学号 DESC"
+        form.DataGrid1.CurrentRowIndex = 0
+        form.Button1.PerformClick()
+        form.DataGrid1.CurrentRowIndex = 1
+        form.Button1.PerformClick()
+        Assert.Equal({"1"}, students.Rows.Cast(Of DataRow).Select(Function(r) r("学号")))
     End Sub
 
     <Fact>
