@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On 
 Imports System
 Imports System.Windows.Forms
-Imports CrystalDecisions.Windows.Forms
 Imports System.Drawing.Printing
 Imports System.Data.OleDb
 Public Class result
@@ -29,40 +28,40 @@ Public Class result
     ''' fraction that rounds to 100 carries into the integer part, so 2.996 gives "3". A negative value
     ''' keeps its sign, so -0.456 gives "-0.46".
     ''' </summary>
-    Function change(ByVal ddd As Decimal) As String
-Dim aaii As Integer
-Dim aass As String
-aass = ""
-If ddd = 0 Then
+    Function change(ByVal value As Decimal) As String
+Dim whole As Integer
+Dim formatted As String
+formatted = ""
+If value = 0 Then
   Return "0"
 End If
-If ddd < 0 Then
-   aass = change(-ddd)
-   If aass <> "0" Then aass = "-" & aass
-   Return aass
+If value < 0 Then
+   formatted = change(-value)
+   If formatted <> "0" Then formatted = "-" & formatted
+   Return formatted
 End If
-If ddd >= 1 Then
-   aaii = Int(ddd)
-   ddd = ddd - aaii
-   aass = aaii.ToString
+If value >= 1 Then
+   whole = Int(value)
+   value = value - whole
+   formatted = whole.ToString
 Else
-   aass = "0"
+   formatted = "0"
 End If
-If ddd > 0 Then
-   ddd = ddd * 100
+If value > 0 Then
+   value = value * 100
    ' Convert.ToInt32 rounds halves to even, so 0.125 gives "0.12".
-   ddd = Convert.ToInt32(ddd)
-   If ddd >= 100 Then
-      Return (aaii + 1).ToString
-   ElseIf ddd >= 10 Then
-      Return aass & "." & ddd.ToString
-   ElseIf ddd > 0 Then
-      Return aass & "." & "0" & ddd.ToString
+   value = Convert.ToInt32(value)
+   If value >= 100 Then
+      Return (whole + 1).ToString
+   ElseIf value >= 10 Then
+      Return formatted & "." & value.ToString
+   ElseIf value > 0 Then
+      Return formatted & "." & "0" & value.ToString
    Else
-      Return aass
+      Return formatted
   End If
 Else
-   Return aass
+   Return formatted
 End If
     End Function
 
@@ -202,13 +201,13 @@ End If
  MyCom.Parameters.Clear()
  MyCom.Parameters.AddWithValue("@qname", thePublic.qn(i) & "")
   MyCom.ExecuteNonQuery()
- Catch ess As Exception
+ Catch ex As Exception
   ' A failed question update is reported, and the loop goes on to the next question.
   MsgBox("向问题数据表中添加分析数据时失败")
  End Try
     End If
  Next i
-Catch e4 As Exception
+Catch ex As Exception
 
 End Try
 ' Bound after the loop, so rows added before a failure still show.
@@ -231,14 +230,14 @@ Dim st As String
  MyCom.Parameters.AddWithValue("@pname", thePublic.thename & "")
 Try
  MyCom.ExecuteNonQuery()
-Catch e30 As Exception
+Catch ex As Exception
  MsgBox("向试卷数据表中添加分析数据时失败")
 End Try
    End If
 End Sub
 
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The connection stays open from Load until this point.
         MyCon.Close()
         Me.Close()
