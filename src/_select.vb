@@ -143,9 +143,8 @@ Public Class _select
     '删除某个试卷的分析信息
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         thename = ListBox1.Items.Item(ListBox1.SelectedIndex)
-        Dim x As Integer = MessageBox.Show("确实要删除试卷—" & thename & "—的分析信息吗？", "操作提示", MessageBoxButtons.YesNo)
-        ' 7 is DialogResult.No; only Yes and No can come back.
-        If x = 7 Then Exit Sub
+        Dim x As DialogResult = MessageBox.Show("确实要删除试卷—" & thename & "—的分析信息吗？", "操作提示", MessageBoxButtons.YesNo)
+        If x = DialogResult.No Then Exit Sub
         Dim i As Integer
         '读试卷表
         MyCom.CommandText = "select * from paper"
@@ -215,9 +214,9 @@ Public Class _select
 
     '全部删除
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim x As Integer
+        Dim x As DialogResult
         x = MessageBox.Show("确实要删除全部试卷的分析信息吗？", "操作提示", MessageBoxButtons.YesNo)
-        If x = 7 Then
+        If x = DialogResult.No Then
             Exit Sub
         Else
             '先删除问题表

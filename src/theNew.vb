@@ -45,7 +45,7 @@ Public Class theNew
         '连接到数据库
         MyCom.Connection = MyCon
         '告诉数据库指令是SQL指令
-        MyCom.CommandType = 1
+        MyCom.CommandType = CommandType.Text
         '添加第一列
         C = New DataColumn
         C.DataType = System.Type.GetType("System.String")
@@ -112,7 +112,7 @@ Public Class theNew
         Dim Sql2 As String
         Sql2 = "Select * From paper where pname=?"
         '告诉数据库指令是SQL指令
-        MyCom.CommandType = 1
+        MyCom.CommandType = CommandType.Text
         '设置命令文本
         MyCom.CommandText = Sql2
         MyCom.Parameters.Clear()
