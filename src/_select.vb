@@ -39,7 +39,7 @@ Public Class _select
         MyDataAdapter.Fill(MyDs, "paper")
         ' A new DataSet gets a new binding manager at Position 0, which the scan below relies on;
         ' the same holds after each refill.
-        Navigator = CType(Me.BindingContext(MyDs, "paper"), BindingManagerBase)
+        Navigator = Me.BindingContext(MyDs, "paper")
         ListBox1.Items.Clear()
         ' Position starts at 0 and steps once per row, so items follow the table's row order;
         ' stepping past the last row stays on the last row.
@@ -77,7 +77,7 @@ Public Class _select
         MyDataAdapter.SelectCommand = MyCom
         MyDs = New DataSet()
         MyDataAdapter.Fill(MyDs, "paper")
-        Navigator = CType(Me.BindingContext(MyDs, "paper"), BindingManagerBase)
+        Navigator = Me.BindingContext(MyDs, "paper")
 
         Dim i As Integer
 
@@ -114,7 +114,7 @@ Public Class _select
         MyDataAdapter.SelectCommand = MyCom
         MyDs = New DataSet()
         MyDataAdapter.Fill(MyDs, "question")
-        Navigator = CType(Me.BindingContext(MyDs, "question"), BindingManagerBase)
+        Navigator = Me.BindingContext(MyDs, "question")
 
 
         '再读question表
@@ -153,7 +153,7 @@ Public Class _select
         MyDataAdapter.SelectCommand = MyCom
         MyDs = New DataSet()
         MyDataAdapter.Fill(MyDs, "paper")
-        Navigator = CType(Me.BindingContext(MyDs, "paper"), BindingManagerBase)
+        Navigator = Me.BindingContext(MyDs, "paper")
         For i = 1 To Navigator.Count
             If MyDs.Tables("paper").Rows.Item(Navigator.Position).Item("pname").ToString = thename Then
                 no = MyDs.Tables("paper").Rows.Item(Navigator.Position).Item("pno").ToString
@@ -194,7 +194,7 @@ Public Class _select
         MyDataAdapter.SelectCommand = MyCom
         MyDs = New DataSet()
         MyDataAdapter.Fill(MyDs, "paper")
-        Navigator = CType(Me.BindingContext(MyDs, "paper"), BindingManagerBase)
+        Navigator = Me.BindingContext(MyDs, "paper")
 
         ListBox1.Items.Clear()
         For i = 1 To Navigator.Count

@@ -129,7 +129,7 @@ Public Class theNew
         ' Navigator.Position is 0 after a fresh Fill, so this takes pno from the first paper row
         ' with this name. The insert above failing on a duplicate name is what makes that row the
         ' new paper.
-        no = CInt(CType(MyDs.Tables("paper").Rows(Navigator.Position).Item("pno").ToString, Decimal))
+        no = CInt(MyDs.Tables("paper").Rows(Navigator.Position).Item("pno"))
         Dim entered As DataTable = T.Copy()
         i = 1
         ' Each saved row is removed from T. If an insert fails, the paper and the questions saved
