@@ -80,7 +80,6 @@ Public Class score
         Dim a(thePublic.count) As Double '记录总平均分数
         Dim b(thePublic.count) As Double '计算相关参数
         Dim sq(thePublic.count) As Double '记录均方差
-        Dim high, low, level As Decimal '最高分、最低分率,单题得0分率
 
         Dim i, j As Integer
         Dim s, ss As Decimal
@@ -146,22 +145,21 @@ Public Class score
             If thePublic.high < s Then thePublic.high = s '记录最高分
             If thePublic.low > s Then thePublic.low = s '记录最低分
 
-            level = s '记录各个分数段的人数
             ' Bands assume a 100-point scale; a total such as 39.5 counts below 40, and one below
             ' zero falls in no band.
-            If level >= 0 AndAlso level < 40 Then
+            If s >= 0 AndAlso s < 40 Then '记录各个分数段的人数
                 thePublic.p3 = thePublic.p3 + 1
-            ElseIf level >= 40 AndAlso level < 50 Then
+            ElseIf s >= 40 AndAlso s < 50 Then
                 thePublic.p4 = thePublic.p4 + 1
-            ElseIf level >= 50 AndAlso level < 60 Then
+            ElseIf s >= 50 AndAlso s < 60 Then
                 thePublic.p5 = thePublic.p5 + 1
-            ElseIf level >= 60 AndAlso level < 70 Then
+            ElseIf s >= 60 AndAlso s < 70 Then
                 thePublic.p6 = thePublic.p6 + 1
-            ElseIf level >= 70 AndAlso level < 80 Then
+            ElseIf s >= 70 AndAlso s < 80 Then
                 thePublic.p7 = thePublic.p7 + 1
-            ElseIf level >= 80 AndAlso level < 90 Then
+            ElseIf s >= 80 AndAlso s < 90 Then
                 thePublic.p8 = thePublic.p8 + 1
-            ElseIf level >= 90 Then
+            ElseIf s >= 90 Then
                 thePublic.p9 = thePublic.p9 + 1
             End If
         Next
@@ -194,7 +192,6 @@ Public Class score
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim i, j As Integer
         Dim ts As Decimal
-        Dim s As System.Exception
         thePublic.ccount = T.Rows.Count
         If thePublic.ccount = 0 Then
             MessageBox.Show("请先输入各学生的单项分数", "操作错误")
@@ -207,7 +204,7 @@ Public Class score
                     ' A blank or non-numeric mark stops the whole loop; rows already totalled keep
                     ' their new 总分.
                     ts = ts + CDec(T.Rows(i).Item(thePublic.qn(j)).ToString)
-                Catch s
+                Catch ex As Exception
                     MessageBox.Show("有数据输入不对", "输入错误")
                     Return
                 End Try

@@ -35,7 +35,6 @@ Public Class scorepict
         p(7) = thePublic.p7
         p(8) = thePublic.p8
         p(9) = thePublic.p9
-        p(10) = 0
 
         c = 0
         For s = 3 To 10
@@ -111,7 +110,7 @@ Public Class scorepict
             pc.Dispose()
             l.Dispose()
             g.Dispose()
-        Catch s2 As Exception
+        Catch ex As Exception
             MsgBox("画线时可能存在不合理的数据")
             Me.Close()
         End Try
