@@ -88,7 +88,7 @@ Public Class theNew
                     Exit Sub
                 End If
             Next
-        Catch ex As system.exception
+        Catch ex As Exception
             MessageBox.Show("请将各试题的分数输入完整", "操作错误")
             Exit Sub
         End Try
@@ -118,14 +118,14 @@ Public Class theNew
         MyCom.Parameters.Clear()
         MyCom.Parameters.AddWithValue("pname", thename)
         '创建一个适配器…… 
-        myDataAdapter = New OleDb.OleDbDataAdapter
-        '将适配器的数据从myCom中读取
-        myDataAdapter.SelectCommand = myCom
+        MyDataAdapter = New OleDb.OleDbDataAdapter
+        '将适配器的数据从MyCom中读取
+        MyDataAdapter.SelectCommand = MyCom
         '创建一个数据集，适配器将读取到的数据放入其中
-        myDs = New DataSet
-        '用myDataAdapter填充myDs数据集，起名为paper
-        myDataAdapter.Fill(myDs, "paper")
-        Navigator = Me.BindingContext.Item(myDs, "paper")
+        MyDs = New DataSet
+        '用MyDataAdapter填充MyDs数据集，起名为paper
+        MyDataAdapter.Fill(MyDs, "paper")
+        Navigator = Me.BindingContext.Item(MyDs, "paper")
         ' Navigator.Position is 0 after a fresh Fill, so this takes pno from the first paper row
         ' with this name. The insert above failing on a duplicate name is what makes that row the
         ' new paper.
