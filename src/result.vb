@@ -248,7 +248,7 @@ End Sub
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-Dim ss As New scorepict()
-    ss.ShowDialog()
+Dim formpict As New scorepict()
+    formpict.ShowDialog()
     End Sub
 End Class
